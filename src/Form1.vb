@@ -236,7 +236,7 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, _
       ByVal e As System.EventArgs) Handles Button1.Click
         If (SerialPort1.IsOpen = True) Then
-            If Time_div_set < 16 Then
+            If Time_div_set < 14 Then
                 Time_div_set = Time_div_set + 1
             End If
             Call Time_print()
