@@ -107,6 +107,7 @@ Module Runner
     End Sub
     Sub ClosePort()
         If Ui(Function() Ctl("SerialPort1").IsOpen) Then Click("Button6")
+        Thread.Sleep(100) ' a read that was under way when the port closed has ended
     End Sub
 
     ' Every command that has reached the device stand-in, one a line of its log.
