@@ -4,7 +4,6 @@
 # Needs what .ci/setup installs, root (for the port in /dev) and a display.
 set -e
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
 pgrep -x cupsd >/dev/null || cupsd
 projects="src/Analyzer.vbproj stubs/Device/Device.vbproj stubs/Start/Start.vbproj"
 if [ "$1" = test ]; then projects="$projects tests/Tests.vbproj" program=tests/bin/Debug/net48/Tests.exe

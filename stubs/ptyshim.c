@@ -21,8 +21,7 @@ int ioctl(int fd, unsigned long request, ...)
     if (!real)
         real = (int (*)(int, unsigned long, void *))dlsym(RTLD_NEXT, "ioctl");
     rc = real(fd, request, arg);
-    if (rc == -1 && errno == ENOTTY && (request == TIOCMGET || request == TIOCMSET ||
-                                        request == TIOCMBIS || request == TIOCMBIC)) {
+    if (rc == -1 && errno == ENOTTY && (request == TIOCMGET || request == TIOCMSET)) {
         if (request == TIOCMGET)
             *(int *)arg = 0;
         return 0;

@@ -28,13 +28,13 @@ Module Device
             Dim b = input.ReadByte()
             If b < 0 Then Exit Do
             If b = 13 Then
-                Dim frame = Execute(command.ToString().Trim())
+                Dim frame = Execute(command.ToString())
                 command.Clear()
                 If frame IsNot Nothing Then
                     output.Write(frame, 0, frame.Length)
                     output.Flush()
                 End If
-            ElseIf b <> 10 Then
+            Else
                 command.Append(ChrW(b))
             End If
         Loop
@@ -50,7 +50,7 @@ Module Device
         Dim args = If(parts.Length > 1, parts(1), "").Split(","c).Select(Function(a) CInt(Val(a))).ToArray()
         Select Case parts(0)
             Case "GET" : Return Frame()
-            Case "DIV" : SampleMicroseconds = SampleTime(args(0), args(args.Length - 1))
+            Case "DIV" : SampleMicroseconds = SampleTime(args(0), args(1))
             Case "AC" : AcCoupled = True
             Case "DC" : AcCoupled = False
             Case "OFFSET" : Offset = args(0)
