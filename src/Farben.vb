@@ -532,10 +532,12 @@ Public Class Farben
     ' Falls eine Farbe für die Linie vorhanden ist, dann wir eine dicke Linie gezeichet
     Private Sub DrawPB(ByVal PBx As System.Windows.Forms.PictureBox, ByVal BackBrush As System.Drawing.SolidBrush, ByVal LineColor As System.Drawing.Color)
         ' A new bitmap the size of the PictureBox is made on every call and replaces the previous
-        ' image. Width and Height are the outer size, including the Fixed3D border.
+        ' image, which is freed. Width and Height are the outer size, including the Fixed3D border.
         Dim b As New Bitmap(PBx.Width, PBx.Height)
+        Dim alt As Image = PBx.Image
 
         PBx.Image = b
+        If alt IsNot Nothing Then alt.Dispose()
         Dim g As Graphics = Graphics.FromImage(b)
         ' The whole bitmap is filled first, so the line is always drawn on top of the background
         ' colour.
@@ -550,6 +552,8 @@ Public Class Farben
             g.DrawLine(myPen, 0, PBx.Height \ 2 - 3, PBx.Width - 5, PBx.Height \ 2 - 3)
             myPen.Dispose()
         End If
+        g.Dispose()
+        BackBrush.Dispose()
     End Sub
 
 End Class

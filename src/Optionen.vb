@@ -25,7 +25,7 @@ Public Class Optionen
 
    
     Private Sub TextBox_Wiederholrate_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Wiederholrate.KeyPress
-        If Not (IsNumeric(e.KeyChar)) Then
+        If Not (IsNumeric(e.KeyChar)) And Not (e.KeyChar = vbBack) Then
             e.KeyChar = ""
         End If
 
@@ -40,7 +40,7 @@ Public Class Optionen
     End Sub
 
     Private Sub TextBox_Uss_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Uss.KeyPress
-        If Not (IsNumeric(e.KeyChar)) And Not (e.KeyChar = ",") Then
+        If Not (IsNumeric(e.KeyChar)) And Not (e.KeyChar = ",") And Not (e.KeyChar = vbBack) Then
             e.KeyChar = ""
         End If
     End Sub
@@ -66,7 +66,7 @@ Public Class Optionen
     End Sub
    
     Private Sub TextBox_UssGraphik_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_UssGraphik.KeyPress
-        If Not (IsNumeric(e.KeyChar)) And Not (e.KeyChar = ",") Then
+        If Not (IsNumeric(e.KeyChar)) And Not (e.KeyChar = ",") And Not (e.KeyChar = vbBack) Then
             e.KeyChar = ""
         End If
     End Sub

@@ -31,7 +31,7 @@ Module daten
         GZipStream.Read(header, 0, 1)
         ' The first byte gives the header length, so the rest lands from index 0: version at 0-1,
         ' scale 2, time base 3, trigger offset 4, position 5-6.
-        GZipStream.Read(puffer, 0, header(0))
+        lesen(GZipStream, puffer, header(0))
         If puffer(0) = Form1.Version(0) And puffer(1) = Form1.Version(1) And header(0) = 7 Then
             ldDIV_teiler = puffer(2) 'DIV teiler
             ldTime_div_set = puffer(3) ' time_divset
@@ -39,7 +39,7 @@ Module daten
             ldTrPoint = puffer(6) ' TrgPST L
             ' High byte shifted up plus low byte, e.g. low 44 and high 1 give 300.
             ldTrPoint = puffer(5) + (ldTrPoint << 8)
-            GZipStream.Read(puffer, 0, 32 * 1024) 'DataContent
+            lesen(GZipStream, puffer, 32 * 1024 + 1) 'DataContent, the 32769 samples speichern wrote
             ldmaxDatValue = 0
             Dim minvalue As Byte = 255
             For j As Long = 0 To 32 * 1024
@@ -56,4 +56,15 @@ Module daten
         End If
         GZipStream.Close()
     End Function
+
+    ' One Read of a decompressing stream may give fewer bytes than asked, so this reads until
+    ' count bytes are in puffer or the stream ends.
+    Private Sub lesen(ByVal GZipStream As IO.Compression.GZipStream, ByVal puffer() As Byte, ByVal count As Integer)
+        Dim gelesen As Integer = 0
+        Dim n As Integer
+        Do
+            n = GZipStream.Read(puffer, gelesen, count - gelesen)
+            gelesen = gelesen + n
+        Loop While n > 0 And gelesen < count
+    End Sub
 End Module

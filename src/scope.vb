@@ -10,7 +10,7 @@ Module scope
         ' A missing value and an empty string both equal Nothing here, so either is overwritten
         ' with the default.
         If value = Nothing Then
-            My.Computer.Registry.CurrentUser.CreateSubKey(SoftwareKey & "\" & SubKey)
+            My.Computer.Registry.CurrentUser.CreateSubKey(SoftwareKey & "\" & SubKey).Close()
             WriteRegEntry(SubKey, VarName, defaultValue)
             Return defaultValue
         End If
@@ -24,7 +24,7 @@ Module scope
         ' Under late binding a stored 0 also equals Nothing, so an ARGB of 0 reads back as the
         ' default.
         If My.Computer.Registry.GetValue(RegKey & SubKey, VarName, Nothing) = Nothing Then
-            My.Computer.Registry.CurrentUser.CreateSubKey(SoftwareKey & SubKey)
+            My.Computer.Registry.CurrentUser.CreateSubKey(SoftwareKey & SubKey).Close()
             WriteRegColor(SubKey, VarName, defaultValue)
             Return defaultValue
         End If
