@@ -74,7 +74,7 @@ Public Class Form1
         Dim penDR As New Pen(Color.DarkRed, 3)
         Dim Framework As BufferedGraphicsContext
         Dim Frontbuffer As BufferedGraphics
-        Dim g As Graphics
+        Dim g, gBox As Graphics
         Dim X, Y, X1, X2, Y1, Y2 As Decimal
         Dim Trig_Cont As Byte
 
@@ -86,8 +86,9 @@ Public Class Form1
         Framework.MaximumBuffer = New Size( _
             Me.PictureBox1.Width + 1, Me.PictureBox1.Height + 1)
 
+        gBox = PictureBox1.CreateGraphics()
         Frontbuffer = Framework.Allocate( _
-            PictureBox1.CreateGraphics(), _
+            gBox, _
             New Rectangle(0, 0, Me.PictureBox1.Width, Me.PictureBox1.Height))
 
         Frontbuffer.Graphics.FillRectangle(Brushes.ForestGreen, _
@@ -158,6 +159,13 @@ Public Class Form1
         DrawLines(g, TimeLinePoint2, myColorT2)
         DrawLines(g, TimeLinePoint1, myColorT1)
 
+        Frontbuffer.Dispose()
+        gBox.Dispose()
+        g.Dispose()
+        penB.Dispose()
+        penG.Dispose()
+        penDG.Dispose()
+        penDR.Dispose()
     End Sub
 
     Private Sub Form1_SizeChanged(ByVal sender As Object, _
@@ -658,8 +666,8 @@ Public Class Form1
                 TimeLinePoint2 = myPoint
             End If
 
-            g.Dispose()
         End If
+        g.Dispose()
     End Sub
 
     Private Sub DrawLines(ByVal graph As Graphics, ByVal p As Point, ByVal c As System.Drawing.Color)
@@ -675,6 +683,7 @@ Public Class Form1
             ' The small square above the plot, at y 35..40, marks the top of the cursor.
             graph.DrawRectangle(penT, p.X - 3, 35, 5, 5)
             graph.DrawLine(penT, P1, P2)
+            penT.Dispose()
         End If
     End Sub
 
