@@ -184,11 +184,19 @@ Public Class Form1
             ' restart_count is cleared inside this block, so the test always holds and GET goes
             ' out on every tick.
             If (restart_count = 1) Then
-                SerialPort1.Write("GET") 'GET-dateien senden
-                SerialPort1.Write(vbCr) 'Carriage return
-                ' Resetting the index makes the next reply fill Data from the start; the frame
-                ' drawn above comes from the previous reply.
-                Byte_RX_Count = 0
+                ' Resetting the index before GET, under the lock of the receive loop, makes the reply
+                ' fill Data from the start; the frame drawn above comes from the previous reply.
+                SyncLock Data
+                    Byte_RX_Count = 0
+                End SyncLock
+                ' A device that has gone away (unplugged) closes the port and is reported.
+                Try
+                    SerialPort1.Write("GET") 'GET-dateien senden
+                    SerialPort1.Write(vbCr) 'Carriage return
+                Catch ex As Exception
+                    Button6_Click(Button6, e)
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                End Try
                 restart_count = 0
             End If
         End If
@@ -199,12 +207,18 @@ Public Class Form1
         'Funktion die den Seriellen-Port öffnet oder Schließt
 
         If (SerialPort1.IsOpen = False) Then
+            ' A port that is busy or not there is reported and leaves everything as it was.
+            Try
+                SerialPort1.Open()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
+            End Try
             Button6.Text = "CLOSE"
             Button6.BackColor = SystemColors.Control
             ' The port name cannot be changed while the port is open, so the list stays locked
             ' until CLOSE.
             ComboBox1.Enabled = False
-            SerialPort1.Open()
 
             ' Opening always starts at 1 ms/div, and the trackbars are set to the values sent so
             ' the controls match the device.
@@ -443,19 +457,20 @@ Public Class Form1
         Dim i As Integer
 
         If (SerialPort1.IsOpen = True) Then
+            SyncLock Data
+                For i = 1 To SerialPort1.BytesToRead
+                    ' DataReceived is raised on a worker thread, not the UI thread; bytes are stored
+                    ' in arrival order starting at Byte_RX_Count.
+                    Data(Byte_RX_Count) = SerialPort1.ReadByte()
+                    Byte_RX_Count = Byte_RX_Count + 1
+                    ' The index runs 0..512 and then wraps to 0, so a reply longer than 513 bytes
+                    ' overwrites its own start.
+                    If Byte_RX_Count > 512 Then
+                        Byte_RX_Count = 0
+                    End If
 
-            For i = 1 To SerialPort1.BytesToRead
-                ' DataReceived is raised on a worker thread, not the UI thread; bytes are stored
-                ' in arrival order starting at Byte_RX_Count.
-                Data(Byte_RX_Count) = SerialPort1.ReadByte()
-                Byte_RX_Count = Byte_RX_Count + 1
-                ' The index runs 0..512 and then wraps to 0, so a reply longer than 513 bytes
-                ' overwrites its own start.
-                If Byte_RX_Count > 512 Then
-                    Byte_RX_Count = 0
-                End If
-
-            Next
+                Next
+            End SyncLock
         End If
 
     End Sub

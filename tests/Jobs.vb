@@ -69,6 +69,16 @@ Module Jobs
         Expect(Ui(Function() Ctl("SerialPort1").IsOpen), False, "port after CLOSE")
         Expect(Text("Button6"), "OPEN", "button after CLOSE")
         Expect(Ui(Function() Ctl("ComboBox1").Enabled), True, "port list after CLOSE")
+        ' A port that is not there (COM1 stays when no port is found): a message, and nothing opens.
+        Ui(Sub() Ctl("SerialPort1").PortName = "COM1")
+        Program.BeginInvoke(Sub() Ctl("Button6").PerformClick())
+        Try
+            Dim message = Dialog()
+            Ui(Sub() message.Close())
+        Finally
+            Ui(Sub() Ctl("SerialPort1").PortName = Port)
+        End Try
+        Expect(Text("Button6") & Ui(Function() Ctl("ComboBox1").Enabled), "OPENTrue", "button and port list after a failed OPEN")
     End Sub
 
     Sub LiveTrace()
@@ -82,6 +92,26 @@ Module Jobs
         Dim samples As Integer = Ui(Function() Ctl("Time_Bytes_Print"))
         If data.Max() - data.Min() < 60 Then Throw New Exception("no frame from the device in Data")
         ExpectTrace(Shot(), Plot(), data, samples, "frame")
+        ' A redraw, as on each tick or resize, frees what it drew with: 100 more take no memory.
+        Dim before = Process.GetCurrentProcess().WorkingSet64
+        Ui(Sub()
+               For n = 1 To 100
+                   Raise(Program, "OnSizeChanged", EventArgs.Empty)
+               Next
+           End Sub)
+        Dim grown = (Process.GetCurrentProcess().WorkingSet64 - before) \ 1048576
+        If grown > 50 Then Throw New Exception($"100 redraws took {grown} MB more memory")
+        ' A device that goes away while open (a pty of socat's, ended): the port closes, with a message.
+        Dim gone = Process.Start("socat", "pty,raw,echo=0,link=/tmp/scope-gone EXEC:cat")
+        WaitFor(Function() File.Exists("/tmp/scope-gone"))
+        Ui(Sub() Ctl("SerialPort1").PortName = "/tmp/scope-gone")
+        Click("Button6")
+        gone.Kill()
+        Dim message = Dialog()
+        Ui(Sub() message.Close())
+        File.Delete("/tmp/scope-gone")
+        Ui(Sub() Ctl("SerialPort1").PortName = Port)
+        Expect(Text("Button6") & Ui(Function() Ctl("SerialPort1").IsOpen), "OPENFalse", "button and port after the device went away")
     End Sub
 
     ReadOnly Steps As String(,) = {
@@ -197,8 +227,8 @@ Module Jobs
         Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim started = Date.Now.AddSeconds(-1)
         Program.BeginInvoke(Sub() Ctl("Button7").PerformClick())
-        Dim dialog = WaitFor(Function() Ui(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot Program AndAlso f.Visible)))
-        Ui(Sub() dialog.AcceptButton.PerformClick())
+        Dim printerDialog = Dialog()
+        Ui(Sub() printerDialog.AcceptButton.PerformClick())
         Dim pdf = WaitFor(Function() If(Directory.Exists(folder), Directory.GetFiles(folder).FirstOrDefault(Function(f) File.GetLastWriteTime(f) > started), Nothing), 60)
         Thread.Sleep(1000)
         Dim png = Path.Combine(Path.GetTempPath(), "scope-page")

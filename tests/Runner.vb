@@ -61,6 +61,11 @@ Module Runner
         Loop
     End Function
 
+    ' The dialog or message box that the program shows over Form1.
+    Function Dialog() As Form
+        Return WaitFor(Function() Ui(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot Program AndAlso f.Visible)))
+    End Function
+
     ' Runs on the program's UI thread.
     Function Ui(Of T)(work As Func(Of T)) As T
         Return Program.Invoke(work)
