@@ -226,6 +226,7 @@ Public Class Form1
             Call Time_print()
             'default Einstellungen für Trigger
             TrackBar2.Value = 128
+            trigoff = 128
             SerialPort1.Write("TRIGOFF")
             ' Str puts a leading space before positive numbers, so this sends "TRIGOFF 128"
             ' followed by CR.
