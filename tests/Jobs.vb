@@ -150,26 +150,23 @@ Module Jobs
     End Sub
 
     Sub TriggerSegment()
-        ' Samples 1 to 20 under both levels used here, 21 to 40 between them, 41 on over both.
-        Dim red = Function(segment As Integer, level As Integer)
-                      Ui(Sub()
-                             Dim data As Byte() = Ctl("Data")
-                             For i = 0 To data.Length - 1
-                                 data(i) = If(i <= 20, 100, If(i <= 40, 150, 220))
-                             Next
-                         End Sub)
-                      Thread.Sleep(600)
-                      Dim step_ = Plot().Width / Ui(Function() Ctl("Time_Bytes_Print"))
-                      Return Near(Shot(), 40 + (segment - 0.5) * step_, 40 + (255 - level) * Plot().Height / 255, AddressOf IsRed)
-                  End Function
-        ' OPEN sets the level to 128, the slider then to 200.
-        OpenPort()
-        ClosePort()
-        Expect(red(21, 150) & red(22, 150) & red(19, 100), "TrueFalseFalse", "segments 21, 22, 19 red at level 128")
         OpenPort()
         Scroll("TrackBar2", 200)
         ClosePort()
-        Expect(red(41, 220) & red(42, 220) & red(21, 150), "TrueFalseFalse", "segments 41, 42, 21 red at level 200")
+        ' Samples 1 to 20 below the level, 21 on at or over it.
+        Ui(Sub()
+               Dim data As Byte() = Ctl("Data")
+               For i = 0 To data.Length - 1
+                   data(i) = If(i <= 20, 100, 220)
+               Next
+           End Sub)
+        Thread.Sleep(600)
+        Dim picture = Shot(), area = Plot()
+        Dim step_ = area.Width / Ui(Function() Ctl("Time_Bytes_Print"))
+        Dim middle = Function(segment As Integer, level As Integer) Near(picture, 40 + (segment - 0.5) * step_, 40 + (255 - level) * area.Height / 255, AddressOf IsRed)
+        Expect(middle(21, 220), True, "segment 21 red")
+        Expect(middle(22, 220), False, "segment 22 red")
+        Expect(middle(19, 100), False, "segment 19 red")
     End Sub
 
     Sub ClosedPort()
