@@ -430,13 +430,10 @@ Public Class Form1
 
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, _
       ByVal e As System.EventArgs) Handles TrackBar1.Scroll
-        Dim tmp As Byte
         If (SerialPort1.IsOpen = True) Then
 
-            ' TrackBar1 runs 0..255, so the value fits the Byte.
-            tmp = TrackBar1.Value + (0)
             SerialPort1.Write("OFFSET")
-            SerialPort1.Write(Str(tmp))
+            SerialPort1.Write(Str(TrackBar1.Value))
             SerialPort1.Write(vbCr)
 
         End If
@@ -579,10 +576,8 @@ Public Class Form1
     Private Sub TrackBar3_Scroll(ByVal sender As System.Object, _
       ByVal e As System.EventArgs) Handles TrackBar3.Scroll
         If (SerialPort1.IsOpen = True) Then
-            Dim tmp As Byte
-            tmp = TrackBar3.Value + (0)
             SerialPort1.Write("TRIGDEL")
-            SerialPort1.Write(Str(tmp))
+            SerialPort1.Write(Str(TrackBar3.Value))
             SerialPort1.Write(vbCr)
         End If
     End Sub
