@@ -15,8 +15,8 @@ Public Class Form1
     Dim trigoff As Byte 'Offset für Trigger
     Dim TimeLinePoint1 As Point
     Dim TimeLinePoint2 As Point
-    Dim myColorT1 As Object = System.Drawing.Color.DarkBlue
-    Dim myColorT2 As Object = System.Drawing.Color.DarkRed
+    Dim myColorT1 As Color = System.Drawing.Color.DarkBlue
+    Dim myColorT2 As Color = System.Drawing.Color.DarkRed
     Dim movingTimeL1 As Boolean
     Dim movingTimeL2 As Boolean
     Dim visbleTimeL As Boolean
