@@ -72,7 +72,7 @@ Public Class Form1
         Dim penG As New Pen(Color.DarkGray, 1)
         Dim penDG As New Pen(Color.DarkGray, 3)
         Dim penDR As New Pen(Color.DarkRed, 3)
-        Dim Framework As BufferedGraphicsContext
+        Dim Context As BufferedGraphicsContext
         Dim Frontbuffer As BufferedGraphics
         Dim g, gBox As Graphics
         Dim X, Y, X1, X2, Y1, Y2 As Decimal
@@ -81,13 +81,13 @@ Public Class Form1
 
         Trig_Cont = 0
 
-        Framework = BufferedGraphicsManager.Current
+        Context = BufferedGraphicsManager.Current
 
-        Framework.MaximumBuffer = New Size( _
+        Context.MaximumBuffer = New Size( _
             Me.PictureBox1.Width + 1, Me.PictureBox1.Height + 1)
 
         gBox = PictureBox1.CreateGraphics()
-        Frontbuffer = Framework.Allocate( _
+        Frontbuffer = Context.Allocate( _
             gBox, _
             New Rectangle(0, 0, Me.PictureBox1.Width, Me.PictureBox1.Height))
 
