@@ -33,8 +33,8 @@ Public Class Form1
         visbleTimeL = False
         movingTimeL1 = False
         movingTimeL2 = False
-        TimeLinePoint1.X = 40
-        TimeLinePoint2.X = 40
+        TimeLinePoint1.X = box_delta_x
+        TimeLinePoint2.X = box_delta_x
         Time_Bytes_Print = 100
 
         ' This first frame is drawn before Data is set to 128, so it shows the zero level until
@@ -105,8 +105,8 @@ Public Class Form1
             Time_Bytes_Print = 512
         End If
         ' 40 px margin on each side; e.g. the designer size 644 x 531 gives a 564 x 451 plot area.
-        X = CDec(PictureBox1.Width - 80)
-        Y = CDec(PictureBox1.Height - 80)
+        X = PictureBox1.Width - 2 * box_delta_x
+        Y = PictureBox1.Height - 2 * box_delta_y
 
         Y1 = Y / div_y
         X1 = X / div_x
@@ -122,17 +122,17 @@ Public Class Form1
         For i As Decimal = 0 To div_y
             ' The middle lines (4 of 8, 5 of 10) are drawn thicker as the axes.
             If i = (div_y / 2) Then
-                Frontbuffer.Graphics.DrawLine(penDG, 40, Y1 * i + 40, X + 40, Y1 * i + 40)
+                Frontbuffer.Graphics.DrawLine(penDG, box_delta_x, Y1 * i + box_delta_y, X + box_delta_x, Y1 * i + box_delta_y)
             Else
-                Frontbuffer.Graphics.DrawLine(penG, 40, Y1 * i + 40, X + 40, Y1 * i + 40)
+                Frontbuffer.Graphics.DrawLine(penG, box_delta_x, Y1 * i + box_delta_y, X + box_delta_x, Y1 * i + box_delta_y)
             End If
         Next
         'X-Axis
         For i As Decimal = 0 To div_x
             If i = (div_x / 2) Then
-                Frontbuffer.Graphics.DrawLine(penDG, X1 * i + 40, 40, X1 * i + 40, Y + 40)
+                Frontbuffer.Graphics.DrawLine(penDG, X1 * i + box_delta_x, box_delta_y, X1 * i + box_delta_x, Y + box_delta_y)
             Else
-                Frontbuffer.Graphics.DrawLine(penG, X1 * i + 40, 40, X1 * i + 40, Y + 40)
+                Frontbuffer.Graphics.DrawLine(penG, X1 * i + box_delta_x, box_delta_y, X1 * i + box_delta_x, Y + box_delta_y)
             End If
         Next
 
@@ -143,10 +143,10 @@ Public Class Form1
             If Data(i) >= trigoff And Trig_Cont = 0 Then
                 ' Only the first segment whose start sample reaches trigoff is drawn red;
                 ' Trig_Cont stops any later segment in the same frame from being marked.
-                Frontbuffer.Graphics.DrawLine(penDR, (i * X2) - X2 + 40, ((255 - Data(i)) * Y2) + 40, i * X2 + 40, ((255 - Data(i + 1)) * Y2) + 40)
+                Frontbuffer.Graphics.DrawLine(penDR, (i * X2) - X2 + box_delta_x, ((255 - Data(i)) * Y2) + box_delta_y, i * X2 + box_delta_x, ((255 - Data(i + 1)) * Y2) + box_delta_y)
                 Trig_Cont = 1
             Else
-                Frontbuffer.Graphics.DrawLine(penB, (i * X2) - X2 + 40, ((255 - Data(i)) * Y2) + 40, i * X2 + 40, ((255 - Data(i + 1)) * Y2) + 40)
+                Frontbuffer.Graphics.DrawLine(penB, (i * X2) - X2 + box_delta_x, ((255 - Data(i)) * Y2) + box_delta_y, i * X2 + box_delta_x, ((255 - Data(i + 1)) * Y2) + box_delta_y)
 
             End If
         Next
@@ -517,31 +517,31 @@ Public Class Form1
         X = 570
         Y = 440
 
-        Y1 = CDec(Y / div_y)
-        X1 = CDec(X / div_x)
-        Y2 = CDec(Y / 255)
-        X2 = CDec(X / Time_Bytes_Print)
+        Y1 = Y / div_y
+        X1 = X / div_x
+        Y2 = Y / 255
+        X2 = X / Time_Bytes_Print
 
         'Y-Axis
         For i = 0 To div_y
             If i = (div_y / 2) Then
-                g.DrawLine(penDG, 40, Y1 * i + 40, X + 40, Y1 * i + 40)
+                g.DrawLine(penDG, box_delta_x, Y1 * i + box_delta_y, X + box_delta_x, Y1 * i + box_delta_y)
             Else
-                g.DrawLine(penG, 40, Y1 * i + 40, X + 40, Y1 * i + 40)
+                g.DrawLine(penG, box_delta_x, Y1 * i + box_delta_y, X + box_delta_x, Y1 * i + box_delta_y)
             End If
         Next
         'X-Axis
         For i = 0 To div_x
             If i = (div_x / 2) Then
-                g.DrawLine(penDG, X1 * i + 40, 40, X1 * i + 40, Y + 40)
+                g.DrawLine(penDG, X1 * i + box_delta_x, box_delta_y, X1 * i + box_delta_x, Y + box_delta_y)
             Else
-                g.DrawLine(penG, X1 * i + 40, 40, X1 * i + 40, Y + 40)
+                g.DrawLine(penG, X1 * i + box_delta_x, box_delta_y, X1 * i + box_delta_x, Y + box_delta_y)
             End If
         Next
 
         'Connect Points
         For i = 1 To Time_Bytes_Print
-            g.DrawLine(pen, (i * X2) - X2 + 40, ((255 - Data(i)) * Y2) + 40, i * X2 + 40, ((255 - Data(i + 1)) * Y2) + 40)
+            g.DrawLine(pen, (i * X2) - X2 + box_delta_x, ((255 - Data(i)) * Y2) + box_delta_y, i * X2 + box_delta_x, ((255 - Data(i + 1)) * Y2) + box_delta_y)
         Next
 
     End Sub
@@ -593,9 +593,9 @@ Public Class Form1
                 helpL = helpL * (-1)
             End If
 
-            X = CDec(PictureBox1.Width - 80)
-            ' Same division width as the grid in Write_Spectrum (div_x = 10).
-            X1 = CDec(X / 10)
+            X = PictureBox1.Width - 2 * box_delta_x
+            ' Same division width as the grid in Write_Spectrum.
+            X1 = X / div_x
 
             ' One division is X1 pixels and lasts TimeBase, e.g. width 644 gives X1 = 56.4, so
             ' cursors 112.8 px apart at 1 ms/div give 2 ms.
@@ -615,7 +615,7 @@ Public Class Form1
             If pTime <> 0 Then
                 ' A time in ns, µs or ms gives 1000 / t in MHz, kHz or Hz, which is why each
                 ' timebase sets TimeDim and FrequenzDim together; 2 ms gives 500 Hz.
-                pTime = CDec(1000 / pTime)
+                pTime = 1000 / pTime
 
                 If (pTime >= 100) Then
                     TextBox2.Text = Format(CDbl(pTime) + 0.05, "0 ") + FrequenzDim
@@ -661,11 +661,11 @@ Public Class Form1
             'Calculate and Draw new TimeLine
             helpX = e.X
             ' Kept inside the 40 px margins of the plot.
-            If helpX < 40 Then
-                helpX = 40
+            If helpX < box_delta_x Then
+                helpX = box_delta_x
             End If
-            If helpX > PictureBox1.Width - 40 Then
-                helpX = PictureBox1.Width - 40
+            If helpX > PictureBox1.Width - box_delta_x Then
+                helpX = PictureBox1.Width - box_delta_x
             End If
             ' Only the X of the point is used by DrawLines.
             myPoint = New Point(helpX, e.Y)
@@ -688,8 +688,8 @@ Public Class Form1
         ' Does nothing while the cursors are hidden, so Write_Spectrum can call it on every frame.
         If visbleTimeL = True Then
             penT = New Pen(c, 2)
-            P1 = New Point(p.X, 40)
-            P2 = New Point(p.X, PictureBox1.Height - 40 + 2)
+            P1 = New Point(p.X, box_delta_y)
+            P2 = New Point(p.X, PictureBox1.Height - box_delta_y + 2)
 
             ' The small square above the plot, at y 35..40, marks the top of the cursor.
             graph.DrawRectangle(penT, p.X - 3, 35, 5, 5)
