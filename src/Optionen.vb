@@ -100,7 +100,7 @@ Public Class Optionen
         '* Function: Endet Optionen mit OK
         '*******************************************************************************/
         Dim tmp_fft_samples As Short
-        Dim min_fft_samples As Byte
+        Dim old_fft_exp_sampels As Byte
 
         ' The timer is stopped before its interval changes and restarted after. The validating
         ' handler keeps the text at 1 or more when it is empty or zero.
@@ -110,7 +110,7 @@ Public Class Optionen
 
         tmp_fft_samples = ComboBox_FFT_Samples.Text
         ' The exponent in use so far is kept so the change check below can compare against it.
-        min_fft_samples = Form1.fft_exp_sampels
+        old_fft_exp_sampels = Form1.fft_exp_sampels
 
         Form1.fft_exp_sampels = 0
 
@@ -125,7 +125,7 @@ Public Class Optionen
 
         ' The FFT is rebuilt and recalculated only when the exponent differs from the one in use
         ' before this dialog.
-        If min_fft_samples <> Form1.fft_exp_sampels Then
+        If old_fft_exp_sampels <> Form1.fft_exp_sampels Then
 
             Form1.TimeLineData(3) = 1
 
